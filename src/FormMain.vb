@@ -362,6 +362,7 @@ Partial Class FormMain
 
     Private Sub AppStart()
         Try
+            CheckCopy()
             ReadyMainForm()
         Catch ex As System.Exception
         End Try
