@@ -1,0 +1,52 @@
+Public Class ConversionTests
+
+    Private Shared Sub Convert(form As FormMain)
+        CallPrivate(form, "StartConversionProcess")
+        Pump(Function() Not form.BackgroundWorkerImageMagick.IsBusy)
+        Pump()
+    End Sub
+
+    Private Shared Function IsPdf(file As String) As Boolean
+        Return System.IO.File.Exists(file) AndAlso System.IO.File.ReadAllText(file).StartsWith("%PDF")
+    End Function
+
+    <Fact>
+    Public Sub ModeOneMakesOnePdfForEachJpegAtTheChosenQualityAndSkipsMissingFiles()
+        Dim input = NewFolder(), low = NewFolder(), high = NewFolder()
+        Dim a = MakeJpeg(input, "a.jpg", noisy:=True), b = MakeJpeg(input, "b.jpeg"), gone = MakeJpeg(input, "gone.jpg")
+        Dim s = ResetSettings()
+        Using form = StartForm()
+            DropPaths(form, a, gone, b)
+            File.Delete(gone)
+            s.S_OutputFolder = low : s.S_Quality = 5
+            Convert(form)
+            s.S_OutputFolder = high : s.S_Quality = 95
+            Convert(form)
+        End Using
+        Assert.True(IsPdf(Path.Combine(low, "a.pdf")))
+        Assert.True(IsPdf(Path.Combine(low, "b.pdf")))
+        Assert.Equal(2, Directory.GetFiles(low).Length)
+        Assert.True(New FileInfo(Path.Combine(low, "a.pdf")).Length < New FileInfo(Path.Combine(high, "a.pdf")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub ModeTwoWritesTheListAndTheBatchLineForOnePdf()
+        Dim input = NewFolder(), output = NewFolder()
+        Dim a = MakeJpeg(input, "a.jpg"), gone = MakeJpeg(input, "gone.jpg"), b = MakeJpeg(input, "b.jpg")
+        For Each old In Directory.GetFiles(DataFolder, "*.txt")
+            File.Delete(old)
+        Next
+        Dim s = ResetSettings()
+        Using form = StartForm(), answers As New DialogAnswers(DialogAnswers.CloseIt)
+            DropPaths(form, b, gone, a)
+            File.Delete(gone)
+            s.S_OutputFolder = output : s.S_OutputMode = 2 : s.S_OutputPDFName = "100% album.v2"
+            Convert(form)
+        End Using
+        Dim list = Directory.GetFiles(DataFolder, "*.txt").Single()
+        Assert.Equal({Chr(34) & b & Chr(34), Chr(34) & a & Chr(34)}, File.ReadAllLines(list))
+        Dim batch = Directory.GetFiles(DataFolder, "*.bat").Single()
+        Assert.Equal("magick.exe @" & Path.GetFileName(list) & " -density 72 -quality 75 """ & output & "\100%% album.pdf""", File.ReadAllLines(batch).Single())
+    End Sub
+
+End Class
