@@ -11,7 +11,7 @@ Public Class ConversionTests
     End Function
 
     <Fact>
-    Public Sub ModeOneMakesOnePdfForEachJpegAtTheChosenQualityAndSkipsMissingFiles()
+    Public Sub ModeOneMakesOnePdfForEachJpegAtTheChosenQualityOrBesideItsSourceAndSkipsMissingFiles()
         Dim input = NewFolder(), low = NewFolder(), high = NewFolder()
         Dim a = MakeJpeg(input, "a.jpg", noisy:=True), b = MakeJpeg(input, "b.jpeg"), gone = MakeJpeg(input, "gone.jpg")
         Dim s = ResetSettings()
@@ -22,7 +22,10 @@ Public Class ConversionTests
             Convert(form)
             s.S_OutputFolder = high : s.S_Quality = 95
             Convert(form)
+            s.S_SaveAsSource = True
+            Convert(form)
         End Using
+        Assert.True(IsPdf(Path.Combine(input, "b.pdf")))
         Assert.True(IsPdf(Path.Combine(low, "a.pdf")))
         Assert.True(IsPdf(Path.Combine(low, "b.pdf")))
         Assert.Equal(2, Directory.GetFiles(low).Length)
@@ -47,6 +50,39 @@ Public Class ConversionTests
         Assert.Equal({Chr(34) & b & Chr(34), Chr(34) & a & Chr(34)}, File.ReadAllLines(list))
         Dim batch = Directory.GetFiles(DataFolder, "*.bat").Single()
         Assert.Equal("magick.exe @" & Path.GetFileName(list) & " -density 72 -quality 75 """ & output & "\100%% album.pdf""", File.ReadAllLines(batch).Single())
+    End Sub
+
+    <Theory>
+    <InlineData(False, 1, "x", False, "add files in the list")>
+    <InlineData(True, 2, "", False, "output PDF name")>
+    <InlineData(True, 1, "x", True, "does not have write permission")>
+    Public Sub ConvertRefusesAnEmptyListAMissingPdfNameAndAnUnwritableFolder(addFile As Boolean, mode As Integer, pdfName As String, unwritable As Boolean, message As String)
+        Dim input = NewFolder(), output = NewFolder()
+        Dim a = MakeJpeg(input, "a.jpg")
+        Dim s = ResetSettings()
+        s.S_OutputFolder = If(unwritable, Path.Combine(a, "out"), output) : s.S_OutputMode = mode : s.S_OutputPDFName = pdfName
+        Using form = StartForm(), answers As New DialogAnswers(DialogAnswers.CloseIt)
+            If addFile Then DropPaths(form, a)
+            form.ToolStripButtonConvert.PerformClick()
+            Assert.Contains(message, answers.Texts.Single())
+            Assert.False(form.BackgroundWorkerImageMagick.IsBusy)
+        End Using
+        Assert.Empty(Directory.GetFiles(output))
+    End Sub
+
+    <Fact>
+    Public Sub ConvertInTrialWithNoDaysLeftAsksForALicenceAndConvertsNothingWhenItIsClosed()
+        Dim input = NewFolder(), output = NewFolder()
+        Dim s = ResetSettings()
+        s.S_OutputFolder = output
+        Using form = StartForm(), answers As New DialogAnswers(DialogAnswers.CloseIt)
+            DropPaths(form, MakeJpeg(input, "a.jpg"))
+            form.ToolStripButtonConvert.PerformClick()
+            Pump()
+            Assert.IsType(Of FormLicenseActivation)(answers.Taken.Single())
+            Assert.False(form.BackgroundWorkerImageMagick.IsBusy)
+        End Using
+        Assert.Empty(Directory.GetFiles(output))
     End Sub
 
 End Class
