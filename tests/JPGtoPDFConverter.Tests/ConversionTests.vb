@@ -36,7 +36,7 @@ Public Class ConversionTests
     Public Sub ModeTwoWritesTheListAndTheBatchLineForOnePdf()
         Dim input = NewFolder(), output = NewFolder()
         Dim a = MakeJpeg(input, "a.jpg"), gone = MakeJpeg(input, "gone.jpg"), b = MakeJpeg(input, "b.jpg")
-        For Each old In Directory.GetFiles(DataFolder, "*.txt")
+        For Each old In Directory.GetFiles(DataFolder, "*.txt").Concat(Directory.GetFiles(DataFolder, "*.bat"))
             File.Delete(old)
         Next
         Dim s = ResetSettings()

@@ -10,7 +10,9 @@ Public Class StartTests
         s.MainFormTabNo = 1
         s.MainFormSize = New Drawing.Size(900, 600)
         s.ListviewCol1 = 123
-        Using form As New FormMain()
+        Dim app As New JPG_to_PDF_Converter.My.MyApplication()
+        CallPrivate(app, "OnCreateMainForm")
+        Using form = CType(GetType(ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(app), FormMain)
             form.Show()
             Pump()
             Assert.Equal("/tmp/out-start", form.TextBoxOutputFolder.Text)
