@@ -526,7 +526,7 @@ Partial Class FormMain
         'OpenFileDialogForFileList
         '
         Me.OpenFileDialogForFileList.Filter = "JPEG Files (*.JPG, *.JPEG, *.JPE, *.JFIF)|*.JPG;*JPEG;*JPE;*JFIF"
-        Me.OpenFileDialogForFileList.InitialDirectory = "Environment.SpecialFolder.Desktop"
+        Me.OpenFileDialogForFileList.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         Me.OpenFileDialogForFileList.Multiselect = True
         Me.OpenFileDialogForFileList.RestoreDirectory = True
         Me.OpenFileDialogForFileList.Title = "Select Files"

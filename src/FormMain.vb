@@ -315,7 +315,7 @@ Partial Class FormMain
                 End If
             Next
         Catch ex As System.Exception
-            LockScreen(False, String.Empty)
+            Me.Invoke(Sub() LockScreen(False, String.Empty))
         End Try
     End Sub
 
@@ -540,7 +540,7 @@ Partial Class FormMain
     Private Sub RemoveAllItems()
         Try
             ' Asks before clearing. An empty list skips the prompt.
-            If (ListViewMain.Items.Count > 0 AndAlso MsgBox("Do you really want to clear the 'File List'?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, __ProductName) = vbYes) Then
+            If (ListViewMain.Items.Count > 0 AndAlso MsgBox("Do you really want to clear the 'File List'?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, __ProductName) = vbYes) Then
                 With (ListViewMain)
                     .BeginUpdate()
                     .Items.Clear()
@@ -704,6 +704,7 @@ Partial Class FormMain
                 ' both workers' RunWorkerCompleted handlers do.
                 ToolStripProgressBarProcessing.Style = ProgressBarStyle.Marquee
                 ListViewMain.AllowDrop = False
+                LabelDropFiles.AllowDrop = False
                 ToolStripButtonAddFiles.Enabled = False
                 ToolStripButtonAddFolders.Enabled = False
                 ToolStripButtonConvert.Enabled = False
@@ -720,6 +721,7 @@ Partial Class FormMain
                 ToolStripButtonAddFiles.Enabled = True
                 ToolStripButtonAddFolders.Enabled = True
                 ListViewMain.AllowDrop = True
+                LabelDropFiles.AllowDrop = True
                 ToolStripButtonConvert.Enabled = True
                 ToolStripButtonMoveUp.Enabled = True
                 ToolStripButtonMoveDown.Enabled = True
@@ -849,6 +851,7 @@ Partial Class FormMain
                                 .Arguments = pImageMagickInfo
                                 piProcess = Process.Start(psiProcessStartInfo)
                                 piProcess.WaitForExit()
+                                piProcess.Dispose()
                             End If
                         Next
                     Case 2
@@ -873,7 +876,9 @@ Partial Class FormMain
                             If (System.IO.File.Exists(pImageFile)) Then pTxtFileStream.WriteLine(Chr(34) & pImageFile & Chr(34))
                         Next
                         pTxtFileStream.Close()
-                        Dim pBatFileStream As System.IO.StreamWriter = New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\" & __AppDataFolder & "\" & __AppDataProductName & "\" & pBatFile)
+                        ' The command interpreter reads a batch file in the console (OEM) code page, so
+                        ' the batch is written in it and an output path with accented letters survives.
+                        Dim pBatFileStream As System.IO.StreamWriter = New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\" & __AppDataFolder & "\" & __AppDataProductName & "\" & pBatFile, False, System.Text.Encoding.GetEncoding(System.Globalization.CultureInfo.CurrentCulture.TextInfo.OEMCodePage))
                         ' A batch file expands percent signs, so each % in the output path is
                         ' doubled to stay literal. The input paths go through the @ list file, so
                         ' this expansion never reaches them.

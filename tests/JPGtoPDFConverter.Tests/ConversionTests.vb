@@ -43,13 +43,15 @@ Public Class ConversionTests
         Using form = StartForm(), answers As New DialogAnswers(DialogAnswers.CloseIt)
             DropPaths(form, b, gone, a)
             File.Delete(gone)
-            s.S_OutputFolder = output : s.S_OutputMode = 2 : s.S_OutputPDFName = "100% album.v2"
+            s.S_OutputFolder = output : s.S_OutputMode = 2 : s.S_OutputPDFName = "100% álbum.v2"
             Convert(form)
         End Using
         Dim list = Directory.GetFiles(DataFolder, "*.txt").Single()
         Assert.Equal({Chr(34) & b & Chr(34), Chr(34) & a & Chr(34)}, File.ReadAllLines(list))
         Dim batch = Directory.GetFiles(DataFolder, "*.bat").Single()
-        Assert.Equal("magick.exe @" & Path.GetFileName(list) & " -density 72 -quality 75 """ & output & "\100%% album.pdf""", File.ReadAllLines(batch).Single())
+        ' The Windows command interpreter reads a batch file in the console (OEM) code page.
+        Dim console = Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.OEMCodePage)
+        Assert.Equal("magick.exe @" & Path.GetFileName(list) & " -density 72 -quality 75 """ & output & "\100%% álbum.pdf""", File.ReadAllLines(batch, console).Single())
     End Sub
 
     <Theory>
