@@ -199,7 +199,7 @@ Partial Class FormMain
         RestoreDefaults()
     End Sub
 
-    Private Sub TextBoxOutputDirectory_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBoxOutputFolder.TextChanged
+    Private Sub TextBoxOutputFolder_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBoxOutputFolder.TextChanged
         Try
             __IsOptionsChanged = True
         Catch ex As System.Exception
@@ -754,23 +754,23 @@ Partial Class FormMain
             ' With a three-letter extension, Directory.GetFiles also matches longer extensions
             ' that begin with it. So *.jpe also finds .jpeg and *.jfi also finds .jfif, but *.jpg
             ' does not find .jpeg.
-            Dim pFiles() As String = System.IO.Directory.GetFiles(pDirectory, "*.jpg")
-            For Each f In pFiles
+            Dim pJpgFiles() As String = System.IO.Directory.GetFiles(pDirectory, "*.jpg")
+            For Each f In pJpgFiles
                 Dim FileInfo As New System.IO.FileInfo(f)
                 BackgroundWorkerForAddingFiles.ReportProgress(0, FileInfo)
             Next
-            Dim pFiles2() As String = System.IO.Directory.GetFiles(pDirectory, "*.jpe")
-            For Each f In pFiles2
+            Dim pJpeFiles() As String = System.IO.Directory.GetFiles(pDirectory, "*.jpe")
+            For Each f In pJpeFiles
                 Dim FileInfo As New System.IO.FileInfo(f)
                 BackgroundWorkerForAddingFiles.ReportProgress(0, FileInfo)
             Next
-            Dim pFiles4() As String = System.IO.Directory.GetFiles(pDirectory, "*.jfi")
-            For Each f In pFiles4
+            Dim pJfiFiles() As String = System.IO.Directory.GetFiles(pDirectory, "*.jfi")
+            For Each f In pJfiFiles
                 Dim FileInfo As New System.IO.FileInfo(f)
                 BackgroundWorkerForAddingFiles.ReportProgress(0, FileInfo)
             Next
-            Dim pFiles5() As String = System.IO.Directory.GetFiles(pDirectory, "*.jif")
-            For Each f In pFiles5
+            Dim pJifFiles() As String = System.IO.Directory.GetFiles(pDirectory, "*.jif")
+            For Each f In pJifFiles
                 Dim FileInfo As New System.IO.FileInfo(f)
                 BackgroundWorkerForAddingFiles.ReportProgress(0, FileInfo)
             Next
