@@ -327,8 +327,7 @@ Partial Class FormMain
             ' Icons are cached in the image list by extension, so the associated icon is extracted
             ' once per extension.
             If Not (ImageListForFileList.Images.ContainsKey(pFileInfo.Extension)) Then
-                Dim pIcon As Icon = SystemIcons.WinLogo
-                pIcon = Icon.ExtractAssociatedIcon(pFileInfo.FullName)
+                Dim pIcon As Icon = Icon.ExtractAssociatedIcon(pFileInfo.FullName)
                 ImageListForFileList.Images.Add(pFileInfo.Extension, pIcon)
             End If
             Dim pListItem As New ListViewItem(pFileInfo.Name)
